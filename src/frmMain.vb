@@ -76,8 +76,7 @@ Public Class frmMain
         End If
 
         If tabControl_1.SelectedIndex.Equals(3) AndAlso Not checkBeforeDownload() Then
-            blCanChangPage = True
-            tabControl_1.SelectedIndex = 2
+            e.Cancel = True
         End If
 
         blCanChangPage = False
@@ -163,7 +162,7 @@ Public Class frmMain
 
         If String.IsNullOrEmpty(txtInstallPath.Text.ToString) Then
             Dim DriverList As List(Of String) = My.Computer.FileSystem.Drives.Where(Function(Drive) Drive.DriveType = IO.DriveType.Fixed).Select(Function(Drive) Drive.Name.ToUpper.
-                                                        Remove(1)).ToList
+                                                        Substring(0, 1)).ToList
 
             If DriverList.Contains("D") Then
                 txtInstallPath.Text = "D:\Syvebex"
