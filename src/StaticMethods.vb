@@ -90,7 +90,7 @@ Module StaticMethods
         Dim strAgencyCode As String = XElement.Load(Path.Combine(strFolder, "ZH-ITM.xml")).Descendants("AgencyCode").First().Value
 
         For Each strForm As String In Directory.GetFiles(Path.Combine(strFolder, "Template"), "*.xml")
-            Dim xForm As XElement = XElement.Load(strForm)
+            Dim xForm As XDocument = XDocument.Load(strForm)
             For Each xCode As XElement In xForm.Descendants("AgencyCode")
                 xCode.Value = strAgencyCode
             Next
