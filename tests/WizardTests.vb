@@ -9,6 +9,14 @@ Public Class WizardTests
 
     Private Const strAddInKey As String = "Software\Microsoft\Office\Word\Addins\SyvebexWordAddIn"
 
+    '由歡迎頁前往安裝選項頁，安裝於 strFolder，不建立捷徑 (mono 沒有 COM)
+    Private Sub ToOptions(f As frmMain, strFolder As String)
+        Click(f.usrCtrl1.btnNext)
+        Click(f.usrCtrl2.btnNext)
+        f.txtInstallPath.Text = strFolder
+        f.chkShortCut.Checked = False
+    End Sub
+
     <Fact>
     Sub Start_OpensOnWelcomePage()
         Wizard.Run(Sub(f)
@@ -92,10 +100,7 @@ Public Class WizardTests
         Dim strFolder As String = NewFolder()
         Directory.CreateDirectory(Path.Combine(strFolder, "SYVEBEXHtml2Pdf"))
         Wizard.Run(Sub(f)
-                       Click(f.usrCtrl1.btnNext)
-                       Click(f.usrCtrl2.btnNext)
-                       f.txtInstallPath.Text = strFolder
-
+                       ToOptions(f, strFolder)
                        Assert.Equal("安裝前檢查", Click(f.usrCtrl3.btnNext))
                        Assert.Equal(2, f.tabControl_1.SelectedIndex)
                        Assert.True(f.tPageOption.Visible)
@@ -109,10 +114,7 @@ Public Class WizardTests
         Registry.CurrentUser.DeleteSubKeyTree(strAddInKey, False)
         Dim strFolder As String = NewFolder()
         Wizard.Run(Sub(f)
-                       Click(f.usrCtrl1.btnNext)
-                       Click(f.usrCtrl2.btnNext)
-                       f.txtInstallPath.Text = strFolder
-                       f.chkShortCut.Checked = False
+                       ToOptions(f, strFolder)
 
                        Click(f.usrCtrl3.btnNext)
                        WaitFor(Function() f.usrCtrl4.btnNext.Enabled, 30)
@@ -147,10 +149,7 @@ Public Class WizardTests
         SetOffice("Word.Application.16")
         Dim strFolder As String = NewFolder()
         Wizard.Run(Sub(f)
-                       Click(f.usrCtrl1.btnNext)
-                       Click(f.usrCtrl2.btnNext)
-                       f.txtInstallPath.Text = strFolder
-                       f.chkShortCut.Checked = False
+                       ToOptions(f, strFolder)
                        f.chkH2p.Checked = False
 
                        Click(f.usrCtrl3.btnNext)
