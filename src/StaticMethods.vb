@@ -115,13 +115,12 @@ Module StaticMethods
     End Sub
 
     '依更新服務的strName項目(如Config)取得最新檔案，以原檔名下載至strFolder
-    Public Function getServerURI(strName As String, strFolder As String) As Uri
+    Public Sub getServerURI(strName As String, strFolder As String)
         Dim fileUri As New Uri(Html2PdfUpdateXML().Element(strName).Value)
         Using client As New WebClient()
             client.DownloadFile(fileUri, Path.Combine(strFolder, Path.GetFileName(fileUri.LocalPath)))
         End Using
-        Return fileUri
-    End Function
+    End Sub
 #End Region
 
 End Module
