@@ -15,4 +15,5 @@ for fw in Framework Framework64; do
 done
 mono "$stubs/UpdateServer/bin/Debug/net48/UpdateServer.exe" "$port" > UpdateServer.log 2>&1 &
 trap "kill $!" EXIT
+for i in $(seq 50); do (exec 3<>"/dev/tcp/localhost/$port") 2>/dev/null && break; sleep 0.2; done
 "$@"
