@@ -91,7 +91,12 @@ Public Class frmMain
         ElseIf tabControl_1.SelectedIndex.Equals(2) Then
             DoInstallOption()
         ElseIf tabControl_1.SelectedIndex.Equals(3) Then
-            DownloadFiles()
+            Try
+                DownloadFiles()
+            Catch ex As Exception
+                '無法取得下載網址(如更新服務無法連線)
+                DownloadFailed(ex)
+            End Try
         ElseIf tabControl_1.SelectedIndex.Equals(4) Then
             DoInstallAction()
         ElseIf tabControl_1.SelectedIndex.Equals(5) Then
@@ -226,10 +231,11 @@ Public Class frmMain
         If h2pWebClient Is Nothing Then
             If chkH2p.Checked Then
                 pnlH2P.Visible = True
+                Dim h2pUri As Uri = StaticMethods.html2Pdf_uri()
                 h2pWebClient = New WebClient()
                 AddHandler h2pWebClient.DownloadProgressChanged, AddressOf OnH2pDownLoadProgressChanged
                 AddHandler h2pWebClient.DownloadFileCompleted, AddressOf OnH2pComplete
-                h2pWebClient.DownloadFileAsync(StaticMethods.html2Pdf_uri(), h2pZipFilePath)
+                h2pWebClient.DownloadFileAsync(h2pUri, h2pZipFilePath)
             Else
                 h2pDownloadComplete = True
             End If
@@ -238,14 +244,17 @@ Public Class frmMain
         If esetWebClient Is Nothing Then
             If chkESET.Checked Then
                 pnlESET.Visible = True
+                Dim esetUri As Uri = StaticMethods.eSet_uri()
                 esetWebClient = New WebClient()
                 AddHandler esetWebClient.DownloadProgressChanged, AddressOf OneSetDownLoadProgressChanged
                 AddHandler esetWebClient.DownloadFileCompleted, AddressOf OneSetComplete
-                esetWebClient.DownloadFileAsync(StaticMethods.eSet_uri(), esetZipFilePath)
+                esetWebClient.DownloadFileAsync(esetUri, esetZipFilePath)
             Else
                 esetDownloadComplete = True
             End If
         End If
+
+        CheckDownLoadComplete()
     End Sub
 
     Private Sub OnH2pDownLoadProgressChanged(ByVal sender As Object, ByVal e As DownloadProgressChangedEventArgs)
@@ -295,6 +304,9 @@ Public Class frmMain
             ' success
             h2pDownloadComplete = True
             CheckDownLoadComplete()
+        Else
+            h2pWebClient = Nothing
+            DownloadFailed(e.Error)
         End If
     End Sub
 
@@ -303,7 +315,16 @@ Public Class frmMain
             ' success
             esetDownloadComplete = True
             CheckDownLoadComplete()
+        Else
+            esetWebClient = Nothing
+            DownloadFailed(e.Error)
         End If
+    End Sub
+
+    '下載失敗：顯示原因並啟用[上一步]，返回後再按[下一步]即重新下載未完成的檔案
+    Private Sub DownloadFailed(ex As Exception)
+        usrCtrl4.btnBack.Enabled = True
+        MessageBox.Show(String.Format("下載失敗，錯誤原因：{0}", ex.Message), "下載失敗", MessageBoxButtons.OK, MessageBoxIcon.Error)
     End Sub
 
     Private Sub CheckDownLoadComplete()

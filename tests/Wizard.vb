@@ -44,8 +44,9 @@ Module Wizard
         failure?.Throw()
     End Sub
 
-    '按下按鈕，以 answer 回答其間開啟的訊息方塊或對話方塊；傳回其標題，未開啟則為 Nothing
-    Function Click(button As Button, Optional answer As DialogResult = DialogResult.OK) As String
+    '按下按鈕，以 answer 回答其間開啟的訊息方塊或對話方塊；傳回其標題，未開啟則為 Nothing。
+    'waitSeconds 大於 0 時，等候 (至多該秒數) 按下後才開啟的對話方塊
+    Function Click(button As Button, Optional answer As DialogResult = DialogResult.OK, Optional waitSeconds As Integer = 0) As String
         Dim caption As String = Nothing
         Using timer As New Windows.Forms.Timer() With {.Interval = 100}
             AddHandler timer.Tick, Sub()
@@ -57,6 +58,7 @@ Module Wizard
                                    End Sub
             timer.Start()
             button.PerformClick()
+            If waitSeconds > 0 Then WaitFor(Function() caption IsNot Nothing, waitSeconds)
         End Using
         Return caption
     End Function

@@ -145,6 +145,39 @@ Public Class WizardTests
     End Sub
 
     <Fact>
+    Sub Download_WhenServiceOrPackageFails_ShowsErrorAndDownloadsAgainAfterBack()
+        SetOffice("Word.Application.16")
+        Dim settings As Global.Setup.My.MySettings = Global.Setup.My.MySettings.Default
+        Dim strService As String = settings.Setup_UpdateService_ClientUpdateService
+        Dim strESet As String = Path.GetFullPath(Path.Combine(Application.StartupPath, "../../../../stubs/UpdateServer/bin/Debug/net48/packages/E-SET"))
+        Try
+            Wizard.Run(Sub(f)
+                           ToOptions(f, NewFolder())
+                           '更新服務無法連線
+                           settings("Setup_UpdateService_ClientUpdateService") = "http://localhost:1/ClientUpdateService"
+                           Assert.Equal("下載失敗", Click(f.usrCtrl3.btnNext))
+                           Assert.True(f.usrCtrl4.btnBack.Enabled)
+                           Assert.False(f.usrCtrl4.btnNext.Enabled)
+
+                           '伺服器沒有 E-SET 套件
+                           settings("Setup_UpdateService_ClientUpdateService") = strService
+                           Directory.Move(strESet, strESet & ".hidden")
+                           Click(f.usrCtrl4.btnBack)
+                           Assert.Equal("下載失敗", Click(f.usrCtrl3.btnNext, waitSeconds:=30))
+                           Assert.False(f.usrCtrl4.btnNext.Enabled)
+
+                           Directory.Move(strESet & ".hidden", strESet)
+                           Click(f.usrCtrl4.btnBack)
+                           Click(f.usrCtrl3.btnNext)
+                           WaitFor(Function() f.usrCtrl4.btnNext.Enabled, 30)
+                       End Sub)
+        Finally
+            settings("Setup_UpdateService_ClientUpdateService") = strService
+            If Directory.Exists(strESet & ".hidden") Then Directory.Move(strESet & ".hidden", strESet)
+        End Try
+    End Sub
+
+    <Fact>
     Sub Install_WordAddInWithoutHtml2Pdf_ShowsErrorAndStays()
         SetOffice("Word.Application.16")
         Dim strFolder As String = NewFolder()
