@@ -400,8 +400,8 @@ Public Class frmMain
                 myProcess.StartInfo.FileName = startPath
                 myProcess.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
 
-                myProcess.StartInfo.Arguments = String.Format(" -u -ag All_Code -url {0}\* FullTrust -n ""{1}"" -d ""{1}""",
-                                                              Application.StartupPath, "Tipo轉檔小工具"
+                myProcess.StartInfo.Arguments = String.Format(" -u -ag All_Code -url ""{0}\*"" FullTrust -n ""{1}"" -d ""{1}""",
+                                                              serverUrl, "Tipo轉檔小工具"
                                                              )
                 myProcess.StartInfo.UseShellExecute = False
                 myProcess.StartInfo.RedirectStandardInput = True

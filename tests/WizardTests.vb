@@ -112,7 +112,7 @@ Public Class WizardTests
     Sub DownloadAndInstall_AllPackages_InstallsAndFinishes()
         SetOffice("Word.Application.16")
         Registry.CurrentUser.DeleteSubKeyTree(strAddInKey, False)
-        Dim strFolder As String = NewFolder()
+        Dim strFolder As String = Path.Combine(NewFolder(), "Syvebex Tools")
         Wizard.Run(Sub(f)
                        ToOptions(f, strFolder)
 
@@ -142,6 +142,9 @@ Public Class WizardTests
             Assert.Equal(3, key.GetValue("LoadBehavior"))
             Assert.Matches("SYVEBEXHtml2Pdf.SyvebexWordAddIn\.vsto\|vstolocal$", CStr(key.GetValue("Manifest")))
         End Using
+        'caspol 替身記錄的授與：FullTrust 給安裝的增益集資料夾
+        Dim grant As String() = File.ReadAllLines("caspol.log").Last().Split(ControlChars.Tab)
+        Assert.Equal(strFolder & "\SYVEBEXHtml2Pdf\*", grant(Array.IndexOf(grant, "-url") + 1))
     End Sub
 
     <Fact>
