@@ -396,21 +396,22 @@ Public Class frmMain
 
                 startPath &= "\v4.0.30319\caspol.exe"
 
-                Dim myProcess As New Process()
-                myProcess.StartInfo.FileName = startPath
-                myProcess.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
+                Using myProcess As New Process()
+                    myProcess.StartInfo.FileName = startPath
+                    myProcess.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
 
-                myProcess.StartInfo.Arguments = String.Format(" -u -ag All_Code -url ""{0}\*"" FullTrust -n ""{1}"" -d ""{1}""",
-                                                              serverUrl, "Tipo轉檔小工具"
-                                                             )
-                myProcess.StartInfo.UseShellExecute = False
-                myProcess.StartInfo.RedirectStandardInput = True
-                myProcess.Start()
+                    myProcess.StartInfo.Arguments = String.Format(" -u -ag All_Code -url ""{0}\*"" FullTrust -n ""{1}"" -d ""{1}""",
+                                                                  serverUrl, "Tipo轉檔小工具"
+                                                                 )
+                    myProcess.StartInfo.UseShellExecute = False
+                    myProcess.StartInfo.RedirectStandardInput = True
+                    myProcess.Start()
 
-                Thread.Sleep(500) '使用sleep 500 毫秒等待起殆啟動
+                    Thread.Sleep(500) '使用sleep 500 毫秒等待起殆啟動
 
-                myProcess.StandardInput.WriteLine("y")
-                myProcess.WaitForExit()
+                    myProcess.StandardInput.WriteLine("y")
+                    myProcess.WaitForExit()
+                End Using
             End If
 
 
@@ -428,20 +429,23 @@ Public Class frmMain
                 Dim f As Type = System.Type.GetTypeFromCLSID(New Guid("72C24DD5-D70A-438B-8A42-98424B88AFB8"))
                 O = Activator.CreateInstance(f)
 
-                objSyvebex2pdfLnk = O.CreateShortcut(Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory) & "\html2PDF.lnk")
-                objSyvebex2pdfLnk.TargetPath = strInstallPath + "\SYVEBEXHtml2Pdf\html2pdf.exe"
-                objSyvebex2pdfLnk.IconLocation = strInstallPath + "\SYVEBEXHtml2Pdf\html2pdf.exe"
-                objSyvebex2pdfLnk.WorkingDirectory = strInstallPath + "\SYVEBEXHtml2Pdf\"
-                objSyvebex2pdfLnk.Save()
+                If chkH2p.Checked Then
+                    objSyvebex2pdfLnk = O.CreateShortcut(Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory) & "\html2PDF.lnk")
+                    objSyvebex2pdfLnk.TargetPath = strInstallPath + "\SYVEBEXHtml2Pdf\html2pdf.exe"
+                    objSyvebex2pdfLnk.IconLocation = strInstallPath + "\SYVEBEXHtml2Pdf\html2pdf.exe"
+                    objSyvebex2pdfLnk.WorkingDirectory = strInstallPath + "\SYVEBEXHtml2Pdf\"
+                    objSyvebex2pdfLnk.Save()
+                    Marshal.FinalReleaseComObject(objSyvebex2pdfLnk)
+                End If
                 '----------------------------------------------------------------------------
-                objSoftwareLnk = O.CreateShortcut(Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory) & "\E-SET.lnk")
-                objSoftwareLnk.TargetPath = strInstallPath + "\E-SET\E-SET.exe"
-                objSoftwareLnk.IconLocation = strInstallPath + "\E-SET\E-SET.exe"
-                objSoftwareLnk.WorkingDirectory = strInstallPath + "\E-SET\"
-                objSoftwareLnk.Save()
-
-                Marshal.FinalReleaseComObject(objSyvebex2pdfLnk)
-                Marshal.FinalReleaseComObject(objSoftwareLnk)
+                If chkESET.Checked Then
+                    objSoftwareLnk = O.CreateShortcut(Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory) & "\E-SET.lnk")
+                    objSoftwareLnk.TargetPath = strInstallPath + "\E-SET\E-SET.exe"
+                    objSoftwareLnk.IconLocation = strInstallPath + "\E-SET\E-SET.exe"
+                    objSoftwareLnk.WorkingDirectory = strInstallPath + "\E-SET\"
+                    objSoftwareLnk.Save()
+                    Marshal.FinalReleaseComObject(objSoftwareLnk)
+                End If
                 Marshal.FinalReleaseComObject(O)
             End If
 
@@ -453,9 +457,9 @@ Public Class frmMain
             blIsInstalled = True
         Catch ioe As IOException
             '處理檔案被其他處理程序所使用(常見)
-            MessageBox.Show(String.Format("安裝失敗，錯誤原因：{0}", ioe.StackTrace), "安裝失敗", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            MessageBox.Show(String.Format("安裝失敗，錯誤原因：{0}", ioe.Message), "安裝失敗", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Catch ex As Exception
-            MessageBox.Show(String.Format("安裝失敗，錯誤原因：{0}", ex.StackTrace), "安裝失敗", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            MessageBox.Show(String.Format("安裝失敗，錯誤原因：{0}", ex.Message), "安裝失敗", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
