@@ -383,12 +383,12 @@ Public Class frmMain
             If chkWord.Checked Then
                 StaticMethods.SyvebexWordAddInRegistry(strInstallPath + "\SYVEBEXHtml2Pdf")
 
-                Dim serverUrl As String = strInstallPath + "\SYVEBEXHtml2Pdf"
+                Dim strSyvebexHtml2pdf As String = strInstallPath + "\SYVEBEXHtml2Pdf"
 
                 Dim startPath As String = "C:\Windows\Microsoft.Net\Framework"
 
                 '取得最新config指定的網址
-                StaticMethods.getServerURI("Config", serverUrl)
+                StaticMethods.getServerURI("Config", strSyvebexHtml2pdf)
 
                 If (IntPtr.Size = 8) Then
                     startPath &= "64"
@@ -401,7 +401,7 @@ Public Class frmMain
                     myProcess.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
 
                     myProcess.StartInfo.Arguments = String.Format(" -u -ag All_Code -url ""{0}\*"" FullTrust -n ""{1}"" -d ""{1}""",
-                                                                  serverUrl, "Tipo轉檔小工具"
+                                                                  strSyvebexHtml2pdf, "Tipo轉檔小工具"
                                                                  )
                     myProcess.StartInfo.UseShellExecute = False
                     myProcess.StartInfo.RedirectStandardInput = True
