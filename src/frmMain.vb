@@ -165,7 +165,7 @@ Public Class frmMain
 #Region "Option Install"
     Private Sub DoInstallOption()
 
-        If String.IsNullOrEmpty(txtInstallPath.Text.ToString) Then
+        If String.IsNullOrEmpty(txtInstallPath.Text) Then
             Dim DriverList As List(Of String) = My.Computer.FileSystem.Drives.Where(Function(Drive) Drive.DriveType = IO.DriveType.Fixed).Select(Function(Drive) Drive.Name.ToUpper.
                                                         Substring(0, 1)).ToList
 
@@ -423,14 +423,14 @@ Public Class frmMain
             '所以通常軟體安裝時都會先建立檔案再建立捷徑
             '--------------------------------------------
             If (chkShortCut.Checked) Then
-                Dim O As Object
+                Dim objShell As Object
                 Dim objSoftwareLnk As Object
                 Dim objSyvebex2pdfLnk As Object
-                Dim f As Type = System.Type.GetTypeFromCLSID(New Guid("72C24DD5-D70A-438B-8A42-98424B88AFB8"))
-                O = Activator.CreateInstance(f)
+                Dim typeShell As Type = System.Type.GetTypeFromCLSID(New Guid("72C24DD5-D70A-438B-8A42-98424B88AFB8"))
+                objShell = Activator.CreateInstance(typeShell)
 
                 If chkH2p.Checked Then
-                    objSyvebex2pdfLnk = O.CreateShortcut(Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory) & "\html2PDF.lnk")
+                    objSyvebex2pdfLnk = objShell.CreateShortcut(Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory) & "\html2PDF.lnk")
                     objSyvebex2pdfLnk.TargetPath = strInstallPath + "\SYVEBEXHtml2Pdf\html2pdf.exe"
                     objSyvebex2pdfLnk.IconLocation = strInstallPath + "\SYVEBEXHtml2Pdf\html2pdf.exe"
                     objSyvebex2pdfLnk.WorkingDirectory = strInstallPath + "\SYVEBEXHtml2Pdf\"
@@ -439,14 +439,14 @@ Public Class frmMain
                 End If
                 '----------------------------------------------------------------------------
                 If chkESET.Checked Then
-                    objSoftwareLnk = O.CreateShortcut(Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory) & "\E-SET.lnk")
+                    objSoftwareLnk = objShell.CreateShortcut(Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory) & "\E-SET.lnk")
                     objSoftwareLnk.TargetPath = strInstallPath + "\E-SET\E-SET.exe"
                     objSoftwareLnk.IconLocation = strInstallPath + "\E-SET\E-SET.exe"
                     objSoftwareLnk.WorkingDirectory = strInstallPath + "\E-SET\"
                     objSoftwareLnk.Save()
                     Marshal.FinalReleaseComObject(objSoftwareLnk)
                 End If
-                Marshal.FinalReleaseComObject(O)
+                Marshal.FinalReleaseComObject(objShell)
             End If
 
             AddProgressBarValue(100)
